@@ -152,16 +152,14 @@ Public Class UC_Pagos
 
         'PAGOS MSC PENDIENTES
         For x = count_Mes_Real To (NumMaxPagosMSC - 1)
-            If x = 0 Then Continue For
             Dim newRow As Integer = DGV_PagosMSC.RowCount
             DGV_PagosMSC.RowCount += 1
-            ' With count_Mes_Real 2 and Max 5, x runs 2 to 4, giving month indices 4, 5 and 6.
-            DGV_PagosMSC.Item("colMesMSC", newRow).Value = GeMonthByIndex(count_Mes_Real + x)
+            ' With count_Mes_Real 2 and Max 5, x runs 2 to 4, giving month indices 3, 4 and 5.
+            DGV_PagosMSC.Item("colMesMSC", newRow).Value = GeMonthByIndex(x + 1)
             DGV_PagosMSC.Item("colImporteMSC", newRow).Value = "PENDIENTE"
         Next
         Txt_PaymentsMSC.Text = count_Mes_Real
-        ' Pending is counted against a fixed 10, not against NumMaxPagosMSC.
-        Txt_PendingsMSC.Text = 10 - count_Mes_Real
+        Txt_PendingsMSC.Text = NumMaxPagosMSC - count_Mes_Real
 
     End Sub
 
