@@ -46,6 +46,15 @@ Public Class UCPagosTests
         Return control
     End Function
 
+    ''' <summary>A student with one monthly payment in each bank, shown in a new control.</summary>
+    Private Shared Function MostrarUnPagoPorBanco(ByVal cod As String) As UC_Pagos.UC_Pagos
+        TipoCobro("T-MEN5", "MENSUALIDAD", True, 5)
+        NuevoAlumno(cod)
+        PagoBNB(cod, "MENS", 1, 100D, "20260105", "093015")
+        PagoMSC(cod, "T-MEN5", 200D, "20260110", "080000")
+        Return Mostrar(cod)
+    End Function
+
     Private Shared Function Grilla(ByVal control As Control, ByVal nombre As String) As DataGridView
         Return CType(control.Controls.Find(nombre, True)(0), DataGridView)
     End Function
@@ -98,11 +107,7 @@ Public Class UCPagosTests
 
     <Fact>
     Public Sub PendingRowsAreBrownAndPaidRowsDarkBlue()
-        TipoCobro("T-MEN5", "MENSUALIDAD", True, 5)
-        NuevoAlumno("T-COL")
-        PagoBNB("T-COL", "MENS", 1, 100D, "20260105", "093015")
-        PagoMSC("T-COL", "T-MEN5", 200D, "20260110", "080000")
-        Dim control = Mostrar("T-COL")
+        Dim control = MostrarUnPagoPorBanco("T-COL")
         For Each nombre In {"DGV_PagosBNB", "DGV_PagosMSC"}
             Dim dgv = Grilla(control, nombre)
             ' Reading FormattedValue raises CellFormatting, which sets the row's colour.
@@ -142,11 +147,7 @@ Public Class UCPagosTests
 
     <Fact>
     Public Sub CodeWithQuoteIsFound()
-        TipoCobro("T-MEN5", "MENSUALIDAD", True, 5)
-        NuevoAlumno("T-O'Q")
-        PagoBNB("T-O'Q", "MENS", 1, 100D, "20260105", "093015")
-        PagoMSC("T-O'Q", "T-MEN5", 200D, "20260110", "080000")
-        Dim control = Mostrar("T-O'Q")
+        Dim control = MostrarUnPagoPorBanco("T-O'Q")
         Assert.Equal("1", Texto(control, "Txt_Payments"))
         Assert.Equal("1", Texto(control, "Txt_PaymentsMSC"))
     End Sub
