@@ -70,9 +70,8 @@ Public Class UC_Pagos
             DGV_PagosBNB.RowCount += 1
 
             DGV_PagosBNB.Item("colConceptoCobro", newRow).Value = DS_PagosBNB_Tbl.Rows(x).Item("ConceptoCobro")
-            ' The month label comes from the row position in date/time order, not from
-            ' PerFacturacion.
-            DGV_PagosBNB.Item("colMes", newRow).Value = GeMonthByIndex(x + 1)
+            ' The month label is the IDMes name of the payment's PerFacturacion.
+            DGV_PagosBNB.Item("colMes", newRow).Value = DS_PagosBNB_Tbl.Rows(x).Item("MES")
             DGV_PagosBNB.Item("colImporte", newRow).Value = DS_PagosBNB_Tbl.Rows(x).Item("Importe")
             'ParaFecha
             fecha = DS_PagosBNB_Tbl.Rows(x).Item("Fecha")
@@ -95,8 +94,7 @@ Public Class UC_Pagos
             DGV_PagosBNB.Item("colImporte", newRow).Value = "PENDIENTE"
         Next
         Txt_Payments.Text = DS_PagosBNB_Count
-        ' With more than 10 payments this value is negative.
-        Txt_Pendings.Text = 10 - DS_PagosBNB_Count
+        Txt_Pendings.Text = Math.Max(0, 10 - DS_PagosBNB_Count)
     End Sub
     Private Sub UpdatePagosMSC()
         'Asigna Mes,Concepto Cobro,Importe y Fecha
@@ -129,9 +127,9 @@ Public Class UC_Pagos
             DGV_PagosMSC.RowCount += 1
 
             isPagoMensual = CBool(DS_PagosMSC_Tbl.Rows(x).Item("PagoMensual"))
-            ' This is overwritten on every row, so the last row's Max decides the pending rows.
-            ' With no rows it stays 0 and no pending rows are added.
-            NumMaxPagosMSC = CShort(DS_PagosMSC_Tbl.Rows(x).Item("Max"))
+            ' The last monthly row's Max decides the pending rows; until a monthly row is read,
+            ' each row's Max stands in. With no rows it stays 0 and no pending rows are added.
+            If isPagoMensual OrElse count_Mes_Real = 0 Then NumMaxPagosMSC = CShort(DS_PagosMSC_Tbl.Rows(x).Item("Max"))
             If isPagoMensual Then
                 count_Mes_Real += 1
                 DGV_PagosMSC.Item("colMesMSC", newRow).Value = GeMonthByIndex(count_Mes_Real)
@@ -159,7 +157,7 @@ Public Class UC_Pagos
             DGV_PagosMSC.Item("colImporteMSC", newRow).Value = "PENDIENTE"
         Next
         Txt_PaymentsMSC.Text = count_Mes_Real
-        Txt_PendingsMSC.Text = NumMaxPagosMSC - count_Mes_Real
+        Txt_PendingsMSC.Text = Math.Max(0, NumMaxPagosMSC - count_Mes_Real)
 
     End Sub
 
@@ -219,8 +217,9 @@ Public Class UC_Pagos
 
     Private Sub DGV_PagosBNB_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DGV_PagosBNB.CellFormatting
         ' Each pending row has "PENDIENTE" in Importe, and that text decides the colour of the
-        ' whole row.
-        If DGV_PagosBNB.Rows(e.RowIndex).Cells("colImporte").Value.ToString = "PENDIENTE" Then
+        ' whole row. Header cells have row index -1 and are left as they are.
+        If e.RowIndex < 0 Then Exit Sub
+        If Convert.ToString(DGV_PagosBNB.Rows(e.RowIndex).Cells("colImporte").Value) = "PENDIENTE" Then
             For Each cell As DataGridViewCell In DGV_PagosBNB.Rows(e.RowIndex).Cells
                 cell.Style.ForeColor = Color.Brown
             Next
@@ -233,7 +232,8 @@ Public Class UC_Pagos
     End Sub
 
     Private Sub DGV_PagosMSC_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DGV_PagosMSC.CellFormatting
-        If DGV_PagosMSC.Rows(e.RowIndex).Cells("colImporteMSC").Value.ToString = "PENDIENTE" Then
+        If e.RowIndex < 0 Then Exit Sub
+        If Convert.ToString(DGV_PagosMSC.Rows(e.RowIndex).Cells("colImporteMSC").Value) = "PENDIENTE" Then
             For Each cell As DataGridViewCell In DGV_PagosMSC.Rows(e.RowIndex).Cells
                 cell.Style.ForeColor = Color.Brown
             Next

@@ -71,14 +71,14 @@ Public Class UCPagosTests
     <Fact>
     Public Sub BnbTabListsPaymentsAndPadsToTenRows()
         NuevoAlumno("T-BNB")
-        PagoBNB("T-BNB", "MENS", 3, 150.5D, "20260105", "093015")
-        PagoBNB("T-BNB", "MENS", 4, 150.5D, "20260203", "141200")
+        PagoBNB("T-BNB", "MENS", 2, 150.5D, "20260105", "093015")
+        PagoBNB("T-BNB", "MENS", 1, 150.5D, "20260203", "141200")
         Dim control = Mostrar("T-BNB")
         control.UpdatePagos()
         Dim lineas = Filas(Grilla(control, "DGV_PagosBNB"))
         Assert.Equal(10, lineas.Length)
-        Assert.Equal("ENERO|MENS|150.50|05/01/2026|09:30:15", lineas(0))
-        Assert.Equal("FEBRERO|MENS|150.50|03/02/2026|14:12:00", lineas(1))
+        Assert.Equal("FEBRERO|MENS|150.50|05/01/2026|09:30:15", lineas(0))
+        Assert.Equal("ENERO|MENS|150.50|03/02/2026|14:12:00", lineas(1))
         Assert.Equal("MARZO||PENDIENTE||", lineas(2))
         Assert.Equal("OCTUBRE||PENDIENTE||", lineas(9))
         Assert.Equal("2", Texto(control, "Txt_Payments"))
@@ -115,6 +115,9 @@ Public Class UCPagosTests
             Dim pendiente = dgv.Rows(1).Cells(0).FormattedValue
             Assert.Equal(Color.DarkBlue, dgv.Rows(0).Cells(0).Style.ForeColor)
             Assert.Equal(Color.Brown, dgv.Rows(1).Cells(0).Style.ForeColor)
+            ' A row just added has no Importe yet.
+            dgv.RowCount += 1
+            Dim nueva = dgv.Rows(dgv.RowCount - 1).Cells(0).FormattedValue
         Next
     End Sub
 
@@ -155,7 +158,7 @@ Public Class UCPagosTests
     <Fact>
     Public Sub MscNonMonthlyPaymentShowsAnteriorAndPendingMonthsFollowThePaidOnes()
         TipoCobro("T-MEN3", "MENSUALIDAD", True, 3)
-        TipoCobro("T-OTRO", "MATRICULA", False, 3)
+        TipoCobro("T-OTRO", "MATRICULA", False, 5)
         NuevoAlumno("T-ANT")
         PagoMSC("T-ANT", "T-MEN3", 200D, "20260110", "080000")
         PagoMSC("T-ANT", "T-OTRO", 50D, "20260115", "080000")
@@ -163,6 +166,6 @@ Public Class UCPagosTests
         PagoMSC("T-ANT0", "T-OTRO", 50D, "20260115", "080000")
         Dim meses = Function(cod As String) Grilla(Mostrar(cod), "DGV_PagosMSC").Rows.Cast(Of DataGridViewRow)().Select(Function(f) f.Cells("colMesMSC").Value).ToArray()
         Assert.Equal({"ENERO", "ANTERIOR", "FEBRERO", "MARZO"}, meses("T-ANT"))
-        Assert.Equal({"ANTERIOR", "ENERO", "FEBRERO", "MARZO"}, meses("T-ANT0"))
+        Assert.Equal({"ANTERIOR", "ENERO", "FEBRERO", "MARZO", "ABRIL", "MAYO"}, meses("T-ANT0"))
     End Sub
 End Class
