@@ -31,7 +31,7 @@ Public Module ModGeneral
     ''' <summary>
     ''' The month's name for 1 to 12, and "" for any other index.
     ''' </summary>
-    Public Function GeMonthByIndex(ByVal index As Integer) As String
+    Public Function GetMonthByIndex(ByVal index As Integer) As String
         If index < 1 OrElse index > 12 Then Return ""
         Return Meses(index - 1)
     End Function

@@ -90,7 +90,7 @@ Public Class UC_Pagos
         For x = DS_PagosBNB_Count To 9
             Dim newRow As Integer = DGV_PagosBNB.RowCount
             DGV_PagosBNB.RowCount += 1
-            DGV_PagosBNB.Item("colMes", newRow).Value = GeMonthByIndex(x + 1)
+            DGV_PagosBNB.Item("colMes", newRow).Value = GetMonthByIndex(x + 1)
             DGV_PagosBNB.Item("colImporte", newRow).Value = "PENDIENTE"
         Next
         Txt_Payments.Text = DS_PagosBNB_Count
@@ -132,7 +132,7 @@ Public Class UC_Pagos
             If isPagoMensual OrElse count_Mes_Real = 0 Then NumMaxPagosMSC = CShort(DS_PagosMSC_Tbl.Rows(x).Item("Max"))
             If isPagoMensual Then
                 count_Mes_Real += 1
-                DGV_PagosMSC.Item("colMesMSC", newRow).Value = GeMonthByIndex(count_Mes_Real)
+                DGV_PagosMSC.Item("colMesMSC", newRow).Value = GetMonthByIndex(count_Mes_Real)
             Else
                 DGV_PagosMSC.Item("colMesMSC", newRow).Value = "ANTERIOR"
             End If
@@ -153,7 +153,7 @@ Public Class UC_Pagos
             Dim newRow As Integer = DGV_PagosMSC.RowCount
             DGV_PagosMSC.RowCount += 1
             ' With count_Mes_Real 2 and Max 5, x runs 2 to 4, giving month indices 3, 4 and 5.
-            DGV_PagosMSC.Item("colMesMSC", newRow).Value = GeMonthByIndex(x + 1)
+            DGV_PagosMSC.Item("colMesMSC", newRow).Value = GetMonthByIndex(x + 1)
             DGV_PagosMSC.Item("colImporteMSC", newRow).Value = "PENDIENTE"
         Next
         Txt_PaymentsMSC.Text = count_Mes_Real
