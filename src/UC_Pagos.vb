@@ -1,9 +1,6 @@
 Imports System.Text
 Public Class UC_Pagos
-    ''' <summary>
-    ''' The starting text is never used, because each update empties the builder before appending.
-    ''' </summary>
-    Dim query As New StringBuilder("Hellow World", 350)
+    Dim query As New StringBuilder(350)
     Dim CodUEELPZ_Value As String = ""
     Dim Curso_Value As String = ""
     Dim DS_Temp As DataSet
